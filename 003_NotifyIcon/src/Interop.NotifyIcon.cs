@@ -4,6 +4,7 @@ namespace NotifyIcon
     using System.Collections;
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
+    using System.Runtime.InteropServices.ComTypes;
 
     /// <summary>
     /// Mirrors the component's menu type constants; the values 1 to 3 must match what the component
@@ -213,6 +214,12 @@ namespace NotifyIcon
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030018)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern CtrlPopupMenu TrackMenu([In, Optional] short x, [In, Optional] short y);
+        public virtual extern event __NotifyIconCtrl_MouseMoveEventHandler MouseMove;
+        public virtual extern event __NotifyIconCtrl_MouseDownEventHandler MouseDown;
+        public virtual extern event __NotifyIconCtrl_MouseUpEventHandler MouseUp;
+        public virtual extern event __NotifyIconCtrl_DblClickEventHandler DblClick;
+        public virtual extern event __NotifyIconCtrl_ContextMenuEventHandler ContextMenu;
+        public virtual extern event __NotifyIconCtrl_ClickEventHandler Click;
     }
 
     /// <summary>
@@ -231,5 +238,153 @@ namespace NotifyIcon
         public virtual extern void Create();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030002)]
         public virtual extern void Destroy();
+    }
+
+    [ComImport, Guid("F4942699-3994-40F3-9606-20AD9A29037A"), CoClass(typeof(CtrlPopupMenuClass))]
+    public interface CtrlPopupMenu : _CtrlPopupMenu
+    {
+    }
+
+    [ComImport, Guid("5B4D7BE9-4AC9-41F2-99FF-70652F8949E5"), CoClass(typeof(NotifyIconCtrlClass))]
+    public interface NotifyIconCtrl : _NotifyIconCtrl, __NotifyIconCtrl_Event
+    {
+    }
+
+    [ComImport, Guid("35B2244D-16B2-4938-83A8-07AF5B2CBFA3"), CoClass(typeof(NotifyIconObjectClass))]
+    public interface NotifyIconObject : _NotifyIconObject
+    {
+    }
+
+    /// <summary>
+    /// The control's events as .NET events; the CLR hands adding and removing handlers to the
+    /// event provider named here.
+    /// </summary>
+    [ComVisible(false), ComEventInterface(typeof(__NotifyIconCtrl), typeof(__NotifyIconCtrl_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface __NotifyIconCtrl_Event
+    {
+        event __NotifyIconCtrl_MouseMoveEventHandler MouseMove;
+        event __NotifyIconCtrl_MouseDownEventHandler MouseDown;
+        event __NotifyIconCtrl_MouseUpEventHandler MouseUp;
+        event __NotifyIconCtrl_DblClickEventHandler DblClick;
+        event __NotifyIconCtrl_ContextMenuEventHandler ContextMenu;
+        event __NotifyIconCtrl_ClickEventHandler Click;
+    }
+
+    /// <summary>
+    /// Each handler gets its own sink, advised on the control's __NotifyIconCtrl connection point;
+    /// removing the last handler unadvises it and releases the connection point.
+    /// </summary>
+    internal sealed class __NotifyIconCtrl_EventProvider : __NotifyIconCtrl_Event, IDisposable
+    {
+        private IConnectionPointContainer m_ConnectionPointContainer;
+        private IConnectionPoint m_ConnectionPoint;
+        private ArrayList m_aEventSinkHelpers;
+
+        public __NotifyIconCtrl_EventProvider(object pointContainer)
+        {
+            this.m_ConnectionPointContainer = (IConnectionPointContainer)pointContainer;
+        }
+
+        private void Advise(Action<__NotifyIconCtrl_SinkHelper> hook)
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    Guid iid = typeof(__NotifyIconCtrl).GUID;
+                    this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out this.m_ConnectionPoint);
+                    this.m_aEventSinkHelpers = new ArrayList();
+                }
+                __NotifyIconCtrl_SinkHelper sink = new __NotifyIconCtrl_SinkHelper();
+                hook(sink);
+                this.m_ConnectionPoint.Advise(sink, out sink.m_dwCookie);
+                this.m_aEventSinkHelpers.Add(sink);
+            }
+        }
+
+        private void Unadvise(Delegate handler, Func<__NotifyIconCtrl_SinkHelper, Delegate> held)
+        {
+            lock (this)
+            {
+                if (handler == null || this.m_aEventSinkHelpers == null)
+                {
+                    return;
+                }
+                foreach (__NotifyIconCtrl_SinkHelper sink in this.m_aEventSinkHelpers)
+                {
+                    if (handler.Equals(held(sink)))
+                    {
+                        this.m_aEventSinkHelpers.Remove(sink);
+                        this.m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if (this.m_aEventSinkHelpers.Count == 0)
+                        {
+                            this.Release();
+                        }
+                        return;
+                    }
+                }
+            }
+        }
+
+        private void Release()
+        {
+            if (Marshal.IsComObject(this.m_ConnectionPoint))
+            {
+                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+            }
+            this.m_ConnectionPoint = null;
+            this.m_aEventSinkHelpers = null;
+        }
+
+        public void Dispose()
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint != null)
+                {
+                    foreach (__NotifyIconCtrl_SinkHelper sink in this.m_aEventSinkHelpers)
+                    {
+                        this.m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                    }
+                    this.Release();
+                }
+            }
+        }
+
+        public event __NotifyIconCtrl_MouseMoveEventHandler MouseMove
+        {
+            add { this.Advise(s => s.m_MouseMoveDelegate = value); }
+            remove { this.Unadvise(value, s => s.m_MouseMoveDelegate); }
+        }
+
+        public event __NotifyIconCtrl_MouseDownEventHandler MouseDown
+        {
+            add { this.Advise(s => s.m_MouseDownDelegate = value); }
+            remove { this.Unadvise(value, s => s.m_MouseDownDelegate); }
+        }
+
+        public event __NotifyIconCtrl_MouseUpEventHandler MouseUp
+        {
+            add { this.Advise(s => s.m_MouseUpDelegate = value); }
+            remove { this.Unadvise(value, s => s.m_MouseUpDelegate); }
+        }
+
+        public event __NotifyIconCtrl_DblClickEventHandler DblClick
+        {
+            add { this.Advise(s => s.m_DblClickDelegate = value); }
+            remove { this.Unadvise(value, s => s.m_DblClickDelegate); }
+        }
+
+        public event __NotifyIconCtrl_ContextMenuEventHandler ContextMenu
+        {
+            add { this.Advise(s => s.m_ContextMenuDelegate = value); }
+            remove { this.Unadvise(value, s => s.m_ContextMenuDelegate); }
+        }
+
+        public event __NotifyIconCtrl_ClickEventHandler Click
+        {
+            add { this.Advise(s => s.m_ClickDelegate = value); }
+            remove { this.Unadvise(value, s => s.m_ClickDelegate); }
+        }
     }
 }
