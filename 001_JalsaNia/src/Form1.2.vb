@@ -195,7 +195,7 @@ INICIO_APLI:
             Dim lls As Integer = 0
             Dim lld As Integer = 0
 
-            With Nhorario
+            With listHORARIOS
                 If .labo_0.Checked = True Then llu = 1
                 If .labo_1.Checked = True Then llm = 1
                 If .labo_2.Checked = True Then llx = 1
@@ -231,7 +231,7 @@ INICIO_APLI:
         bd = "DCPR"
         usu = "root"
 
-        DBCon = New MySQLConnection(New MySQLConnectionString("velnenix.example", "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
+        DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
 
         Try
 
@@ -299,7 +299,7 @@ INICIO_APLI:
         usu = "root"
         ID_USU.Text = usua_W
 
-        DBCon = New MySQLConnection(New MySQLConnectionString("velnenix.example", "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
+        DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
         Try
 
             DBCon.Open()

@@ -57,7 +57,7 @@ Partial Public Class Form1
 
             ' The values must follow the column list: four times and then the day flag, in the
             ' same day order as hentr/hsal _0 to _6.
-            Dim instxt As String = "INSERT INTO DCPR.HORARIOS(LHE1,LHS1,LHE2,LHS2,LL,MHE1,MHS1,MHE2,MHS2,ML,XHE1,XHS1,XHE2,XHS2,XL,JHE1,JHS1,JHE2,JHS2,JL,VHE1,VHS1,VHE2,VHS2,VL,SHE1,SHS1,SHE2,SHS2,SL,DHE1,DHS1,DHE2,DHS2,DL) " & "values( '" & _
+            Dim instxt As String = "INSERT INTO " & TablaHorarios() & "(LHE1,LHS1,LHE2,LHS2,LL,MHE1,MHS1,MHE2,MHS2,ML,XHE1,XHS1,XHE2,XHS2,XL,JHE1,JHS1,JHE2,JHS2,JL,VHE1,VHS1,VHE2,VHS2,VL,SHE1,SHS1,SHE2,SHS2,SL,DHE1,DHS1,DHE2,DHS2,DL) " & "values( '" & _
             EscaparTexto(.hentr1_0.Text) & "','" & _
             EscaparTexto(.hsal1_0.Text) & "','" & _
             EscaparTexto(.hentr2_0.Text) & "','" & _
