@@ -4,10 +4,14 @@
 set -e
 top=$(cd "$(dirname "$0")" && pwd)
 export LANG=es_ES.UTF-8
+# The help viewer that Help.ShowHelp starts (Mono reads it from MONO_HELP_VIEWER).
+export MONO_HELP_VIEWER=xchm
 case "$1" in
   jalsania)
     "$top/mariadb.sh"
-    mkdir -p "$top/run" && cd "$top/run"
+    mkdir -p "$top/run/Resources" && cd "$top/run"
+    # Ayuda opens AppPath\Resources\Ayuda VELTEVIK Retail.chm; AppPath is this working folder.
+    ln -sf "$top/001_JalsaNia/src/Resources/Ayuda VELTEVIK Retail.chm" Resources/
     exec mono "$top/001_JalsaNia/src/bin/Debug/net48/JalsaNia.exe" ;;
   instalador)
     cd "$top/stubs/instalador" && mkdir -p "C:/windows/system32"

@@ -359,7 +359,7 @@ INICIO_APLI:
         dataReader = Nothing
     End Sub
 
-    Public Sub cmdLoadDB_Click()
+    Public Sub cmdLoadDB_Click() Handles ActualizarBaseDatosDeHuellasToolStripMenuItem.Click
         On Error Resume Next
         Dim nbd As String = ""
         nbd = "c:\infoDCPR_NET\dcprhubc" & server.Text & ".fdb"
@@ -543,7 +543,7 @@ INICIO_APLI:
             Dim myCommand As New MySQLCommand
             myCommand.Connection = DBCon
             myCommand.CommandText = "INSERT INTO USUARIOS" & server.Text & "(nombre,telefono,fechaalta,EMAIL,ANACIMIENTO, CARGO, INFOEXTRA, DEPARTAMENTO, seccion,HORARIO,DF,ACTIVO) values('" & EscaparSQL(.nombrealta.Text) & _
-                                                                  "','" & EscaparSQL(.telefonoalta.Text) & "','" & EscaparSQL(.faltaalta.Text) & "','" & EscaparSQL(.emailalta.Text) & "','" & EscaparSQL(.ANACIMIENTOALTA.Text) & "','" & EscaparSQL(.CARGOALTA.Text) & "','" & EscaparSQL(.INFOEXTRAALTA.Text) & "','" & .departamentoALTA.SelectedIndex & "','" & .seccionalta.SelectedIndex & "','" & .horarioALTA.SelectedIndex & "','f','" & activo & "')"
+                                                                  "','" & EscaparSQL(.telefonoalta.Text) & "','" & EscaparSQL(.faltaalta.Text) & "','" & EscaparSQL(.emailalta.Text) & "','" & EscaparSQL(.ANACIMIENTOALTA.Text) & "','" & EscaparSQL(.CARGOALTA.Text) & "','" & EscaparSQL(.INFOEXTRAALTA.Text) & "','" & .departamentoALTA.SelectedIndex & "','" & idseccionesalta(.seccionalta.SelectedIndex) & "','" & .horarioALTA.SelectedIndex & "','f','" & activo & "')"
 
             myCommand.CommandType = CommandType.Text
             myCommand.ExecuteNonQuery()

@@ -14,8 +14,12 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
+    ' The id of each section offered in Alta de Usuario, by its index there (0 for the prompt).
+    Dim idseccionesalta As New List(Of Integer)
+
     Sub llenarSECCIONESalta2() '////////// llenar Combo SECCIONES ALTAUSUARIO//////////////////
         altausuario.seccionalta.Items.Clear()
+        idseccionesalta = New List(Of Integer) From {0}
 
         Select Case (idioma)
             Case 0
@@ -42,6 +46,7 @@ Partial Public Class Form1
         While dr.Read
             For i = 0 To dr.RecordsAffected
                 altausuario.seccionalta.Items.Add(dr.Item("seccion"))
+                idseccionesalta.Add(dr.Item("id"))
             Next i
         End While
 

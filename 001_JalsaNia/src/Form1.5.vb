@@ -396,6 +396,16 @@ Partial Public Class Form1
                 reader = Nothing
 
                 Call showgrid5()
+                Select Case idioma
+                    Case 0
+                        .thoras.Text = "Total Horas Trabajadas: " & totaltrabajado
+                        .tretraso.Text = "Total Horas perdidas del horario: " & horastotales
+                        .tanticipo.Text = "Total Horas Añadidas al Horario: " & diferencia
+                    Case 1
+                        .thoras.Text = "Total Hours Worked: " & totaltrabajado
+                        .tretraso.Text = "Total Hours Lost Time: " & horastotales
+                        .tanticipo.Text = "Total Overtime: " & diferencia
+                End Select
                 ToolStripStatusLabel1.Text = ""
 
             End With

@@ -267,16 +267,15 @@ Partial Public Class Form1
 
         ' Only a code equal to inicio.nserie.Text reaches the drop.
         If codigo = inicio.nserie.Text Then
-            Dim instxt As String = "Drop database dcpr;"
+            Dim instxt As String = "Drop database velnenix_VELTEVIK_Retail_NET;"
 
             Dim command As New MySQLCommand
             command.CommandText = instxt
             command.CommandType = CommandType.Text
             command.Connection = DBCon
-            ' The database is dropped before the fingerprint file is deleted. If Kill throws, the
-            ' database is already gone and End is not reached.
+            ' The database the program connects to, then the fingerprint file that cmdLoadDB_Click loads.
             command.ExecuteNonQuery()
-            Kill("c:\infoDCPR_NET\dcprhubc.fdb")
+            Kill("c:\infoDCPR_NET\dcprhubc" & server.Text & ".fdb")
             Select Case idioma
                 Case 0
                     MsgBox("Base de Datos y Huellas Borrada")

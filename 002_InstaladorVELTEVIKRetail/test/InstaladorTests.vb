@@ -49,6 +49,29 @@ Public Class InstaladorTests
     End Sub
 
     <Fact>
+    Public Sub AyudaAbreElArchivoDeAyudaEnElVisor()
+        Dim visor = Path.Combine(Path.GetTempPath(), "visor-instalador.sh")
+        Dim abierto = visor & ".txt"
+        File.Delete(abierto)
+        File.WriteAllText(visor, "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > '" & abierto & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & visor).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", visor)
+        Try
+            Pulsar("Button4", Carpeta, 0)
+            Dim hasta = Now.AddSeconds(10)
+            While Not File.Exists(abierto) AndAlso Now < hasta
+                Threading.Thread.Sleep(100)
+            End While
+            Threading.Thread.Sleep(200)
+            Dim ayuda = File.ReadAllText(abierto)
+            Assert.Equal(Path.Combine(Carpeta, "Ayuda VELTEVIK Retail.chm"), ayuda)
+            Assert.True(File.Exists(ayuda))
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DriversSinArchivosAvisaYNoRegistraNada()
         Dim vacia = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(vacia)
