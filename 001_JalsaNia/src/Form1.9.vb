@@ -46,7 +46,7 @@ Partial Public Class Form1
             dias &= ", " & d & "he1 VARCHAR(50), " & d & "hs1 VARCHAR(50), " & d & "he2 VARCHAR(50), " & d & "hs2 VARCHAR(50), " & d & "l INT DEFAULT 0"
         Next
         Dim tablas() As String = { _
-            "USUARIOS" & s & " (id INT AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(100), apellidos VARCHAR(100), telefono VARCHAR(50), fechaalta VARCHAR(50), EMAIL VARCHAR(100), ANACIMIENTO VARCHAR(50), CARGO VARCHAR(100), INFOEXTRA VARCHAR(255), DEPARTAMENTO INT, seccion INT, HORARIO INT, DF CHAR(1), ACTIVO INT)", _
+            "USUARIOS" & s & " (id INT AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(100), apellidos VARCHAR(100) NOT NULL DEFAULT '', telefono VARCHAR(50), fechaalta VARCHAR(50), EMAIL VARCHAR(100), ANACIMIENTO VARCHAR(50), CARGO VARCHAR(100), INFOEXTRA VARCHAR(255), DEPARTAMENTO INT, seccion INT, HORARIO INT, DF CHAR(1), ACTIVO INT)", _
             "DEPARTAMENTOS" & s & " (id INT AUTO_INCREMENT PRIMARY KEY, descripcion VARCHAR(100))", _
             "SECCIONES" & s & " (id INT AUTO_INCREMENT PRIMARY KEY, ndepartamento INT, seccion VARCHAR(100))", _
             "HORARIOS" & s & " (id INT AUTO_INCREMENT PRIMARY KEY" & dias & ")", _

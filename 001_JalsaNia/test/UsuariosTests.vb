@@ -93,6 +93,17 @@ Public Class UsuariosTests
     Public Sub ListadoDeUsuariosModificaElElegido()
         Dim f = Preparar(Datos & "INSERT INTO USUARIOS (nombre, apellidos, telefono, fechaalta, EMAIL, ANACIMIENTO, CARGO, INFOEXTRA, DEPARTAMENTO, seccion, HORARIO, DF, ACTIVO) VALUES " &
                          "('Ana', 'Gil', '600', '2024-01-02', 'ana@x', '1990', 'Caja', '', 1, 1, 1, 'f', 1), ('Luis', 'Paz', '700', '2024-01-03', 'luis@x', '1985', 'Mozo', '', 1, 1, 1, 'f', 1)")
+        ' The last user, whom SHOWDATA shows after each Guardar, comes from Alta de Usuario: no surname.
+        Dialogos(Sub() f.AltaDeUsuarioToolStripMenuItem.PerformClick(), Function(d)
+                     Dim a = CType(d, JalsaNia.altausuario)
+                     a.nombrealta.Text = "Eva"
+                     a.departamentoALTA.SelectedIndex = 1
+                     a.seccionalta.SelectedIndex = 1
+                     NBioBSPCOMLib.Lector.PresentarDedo("pulgar")
+                     a.Button1.PerformClick()
+                     a.Button2.PerformClick()
+                     Return True
+                 End Function)
         Dim elegido As String = Nothing, cuantas As String = Nothing, nombreEnGrid As String = Nothing
         Dialogos(Sub() f.ListadoDeUSUARIOSToolStripMenuItem.PerformClick(), Function(d)
                      Dim l = CType(d, JalsaNia.listusu)
@@ -107,12 +118,17 @@ Public Class UsuariosTests
                      l.Activo.Checked = False
                      l.guar.PerformClick()
                      nombreEnGrid = l.DataGrid1.Rows(0).Cells("nombre").Value.ToString()
+                     l.modi.PerformClick()
+                     l.CARGO.Text = "Cajera"
+                     l.guar.PerformClick()
                      Return False
                  End Function)
-        Assert.Equal("2", cuantas)
+        Assert.Equal("3", cuantas)
         Assert.Equal("1|Ana|Gil|600|ana@x|Caja", elegido)
         Assert.Equal("Ana Maria", nombreEnGrid)
-        Assert.Equal("Ana Maria|2|3|2|0;Luis|1|1|1|1", Filas("SELECT nombre, DEPARTAMENTO, seccion, HORARIO, ACTIVO FROM USUARIOS ORDER BY id"))
+        Assert.Equal("Ana Maria|2|3|2|0;Luis|1|1|1|1", Filas("SELECT nombre, DEPARTAMENTO, seccion, HORARIO, ACTIVO FROM USUARIOS WHERE id < 3 ORDER BY id"))
+        ' Eva's Cargo changed after SHOWDATA showed her; her surname stays empty, not another user's.
+        Assert.Equal("Eva||Cajera", Filas("SELECT nombre, apellidos, CARGO FROM USUARIOS WHERE id = 3"))
     End Sub
 
     <Fact>

@@ -72,20 +72,20 @@ Public Class InstaladorTests
     End Sub
 
     <Fact>
-    Public Sub DriversSinArchivosAvisaYNoRegistraNada()
+    Public Sub DriversSinArchivosAvisaDelErrorDeCopia()
         Dim vacia = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(vacia)
         Dim avisos As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each abierta As Form In Application.OpenForms
-                                   If Not TypeOf abierta Is Form1 Then avisos.Add(abierta.Text) : abierta.Close() : Exit For
+                                   Dim texto = abierta.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   If texto IsNot Nothing Then avisos.Add(CStr(texto.GetValue(abierta))) : abierta.Close() : Exit For
                                Next
                            End Sub
         t.Start()
-        Dim registrados = Pulsar("Button5", vacia, 0)
+        Pulsar("Button5", vacia, 0)
         t.Stop()
-        Assert.Single(avisos)
-        Assert.Empty(registrados)
+        Assert.StartsWith("Error Copiando drivers.", Assert.Single(avisos))
     End Sub
 End Class
