@@ -287,6 +287,7 @@ INICIO_APLI:
 
 
         End While
+        dataReader.Close()
         dataReader = Nothing
     End Sub
 
@@ -323,7 +324,7 @@ INICIO_APLI:
         Dim dbpass As String
 
         command.Connection = DBCon
-        command.CommandText = "SELECT * FROM CONFIGURACION" & nom & " where id = '5'"
+        command.CommandText = "SELECT * FROM " & SqlTabla("CONFIGURACION" & nom) & " where id = '5'"
         command.CommandType = CommandType.Text
 
         Try
@@ -356,6 +357,7 @@ INICIO_APLI:
 
 
         End While
+        dataReader.Close()
         dataReader = Nothing
     End Sub
 
@@ -429,6 +431,7 @@ INICIO_APLI:
                 textcompro2.Text = dataReader("Nombre")
 
             End While
+            dataReader.Close()
             dataReader = Nothing
 
 
@@ -514,16 +517,14 @@ INICIO_APLI:
 
         While dataReader.Read()
 
-            Dim cont As Integer = 0
-            For cont = 0 To dataReader.RecordsAffected
-                altausuario.departamentoALTA.Items.Add(dataReader("descripcion"))
-                SECCIONES.depsec.Items.Add(dataReader("descripcion"))
-                SECCIONES.depsecn.Items.Add(dataReader("descripcion"))
-                listusu.departamento.Items.Add(dataReader("descripcion"))
-            Next
+            altausuario.departamentoALTA.Items.Add(dataReader("descripcion"))
+            SECCIONES.depsec.Items.Add(dataReader("descripcion"))
+            SECCIONES.depsecn.Items.Add(dataReader("descripcion"))
+            listusu.departamento.Items.Add(dataReader("descripcion"))
 
 
         End While
+        dataReader.Close()
         dataReader = Nothing
 
     End Sub

@@ -44,12 +44,11 @@ Partial Public Class Form1
             Exit Sub
         End Try
         While dr.Read
-            For i = 0 To dr.RecordsAffected
-                altausuario.seccionalta.Items.Add(dr.Item("seccion"))
-                idseccionesalta.Add(dr.Item("id"))
-            Next i
+            altausuario.seccionalta.Items.Add(dr.Item("seccion"))
+            idseccionesalta.Add(dr.Item("id"))
         End While
 
+        dr.Close()
         dr = Nothing
 
 
@@ -111,13 +110,12 @@ Partial Public Class Form1
             Exit Sub
         End Try
         While dr.Read
-            For i = 0 To dr.RecordsAffected
-                altausuario.horarioALTA.Items.Add(dr.Item("id"))
-                listusu.horario.Items.Add(dr.Item("id"))
+            altausuario.horarioALTA.Items.Add(dr.Item("id"))
+            listusu.horario.Items.Add(dr.Item("id"))
 
-            Next i
         End While
 
+        dr.Close()
         dr = Nothing
 
 
@@ -134,7 +132,7 @@ Partial Public Class Form1
         dtSearch = New MySQLSelectCommand(DBCon, colNames, tableNames, Nothing, Nothing, Nothing).Table
         '###########################################################################################################################
         '##########Rellenar ultimo id#############################
-        altausuario.codalta.Text = dtSearch.Rows.Count + 1
+        altausuario.codalta.Text = Val(dtSearch.Compute("MAX(id)", "").ToString) + 1
         '#########################################################
         dtSearch = Nothing
 
@@ -317,6 +315,7 @@ Partial Public Class Form1
 
         End While
 
+        dr.Close()
         dr = Nothing
 
 

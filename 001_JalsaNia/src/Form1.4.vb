@@ -94,10 +94,10 @@ Partial Public Class Form1
             ' schedule lookup here.
             If tipo = "Incidencia" Then
             Else
-                fecha = Format(Now.Date, "dd/MM/yyyy")
-                ' Weekday counts from the system's first day of week, so which day's columns
-                ' are picked depends on the machine's regional setting.
-                prejecta = Weekday(fecha, FirstDayOfWeek.System)
+                fecha = Now.Date
+                ' Weekday counts from Monday (1, the l columns), whatever the machine's
+                ' regional setting.
+                prejecta = Weekday(fecha, FirstDayOfWeek.Monday)
                 queryCommand7 = New MySQLCommand
                 queryCommand7.Connection = DBCon
                 queryCommand7.CommandText = "SELECT * FROM " & SqlTabla("HORARIOS" & server.Text) & "  where id = '" & SqlTexto(horario) & "'"
@@ -157,7 +157,9 @@ Partial Public Class Form1
                 ' sTiempo is always given the earlier time first. An entry before sal1 is
                 ' measured against ent1. After ent1 it counts as lateness, and at or before
                 ' ent1 it counts as early. For example, with ent1 09:00 and an entry at 09:10,
-                ' retraso comes from sTiempo(09:00, 09:10).
+                ' retraso comes from sTiempo(09:00, 09:10). Both start at 00:00 for each clocking.
+                retraso = "00:00"
+                anticipo = "00:00"
                 Select Case Estado
                     Case "Entrada"
                         If hora < sal1 Then
@@ -174,7 +176,7 @@ Partial Public Class Form1
                             End If 'FIN entrada1
 
                         Else
-                            ' An entry at or after sal2 sets neither value.
+                            ' An entry at or after sal2 leaves both at 00:00.
                             If hora < sal2 Then 'descanso entrada 2
                                 If hora > ent2 Then '' entrada2
                                     pos1 = ent2
@@ -193,8 +195,8 @@ Partial Public Class Form1
                         End If
                     ' For exits the roles are reversed: leaving before the shift end is stored
                     ' as retraso, and leaving at or after it as anticipo. Before ent2 the end
-                    ' is sal1, after ent2 it is sal2, and an exit exactly at ent2 sets neither
-                    ' value.
+                    ' is sal1, after ent2 it is sal2, and an exit exactly at ent2 leaves both at
+                    ' 00:00.
                     Case "Salida"
                         'ingresar hora anticilada o retrasada
                         If hora < ent2 Then 'salida 1
@@ -385,10 +387,9 @@ Partial Public Class Form1
 
         While reader3.Read
 
-            For i As Integer = 0 To reader3.RecordsAffected
-                listinci.linci.Items.Add(reader3("id") & " - " & reader3("descripcion"))
-            Next
+            listinci.linci.Items.Add(reader3("id") & " - " & reader3("descripcion"))
         End While
+        reader3.Close()
         reader3 = Nothing
     End Sub
 

@@ -62,6 +62,7 @@ Partial Public Class Form1
             Listadoinci.USUARIOSempa.Items.Add(reader.Item("id") & " - " & reader.Item("nombre"))
 
         End While
+        reader.Close()
         reader = Nothing
     End Sub
     Public Sub showgrid4()
@@ -73,7 +74,7 @@ Partial Public Class Form1
             If .USUARIOSlistados.SelectedIndex = 0 Then
                 command.CommandText = "SELECT * FROM " & nombreTabla("FICHAJES") & "  where fecha between @desde And @hasta"
             Else
-                command.CommandText = "SELECT usuario,fecha,hora,ES FROM " & nombreTabla("FICHAJES") & "  where codusuario = '" & .USUARIOSlistados.SelectedIndex & "'and fecha between @desde And @hasta"
+                command.CommandText = "SELECT usuario,fecha,hora,ES FROM " & nombreTabla("FICHAJES") & "  where codusuario = '" & Val(.USUARIOSlistados.Text) & "'and fecha between @desde And @hasta"
             End If
             agregarParametro(command, "@desde", .fechalistados1.Text)
             agregarParametro(command, "@hasta", .fechalistados2.Text)
@@ -100,7 +101,7 @@ Partial Public Class Form1
             If .USUARIOSlistados.SelectedIndex = 0 Then
                 command1.CommandText = "SELECT * FROM " & nombreTabla("FICHAJES") & "  where fecha between @desde And @hasta"
             Else
-                command1.CommandText = "SELECT usuario,fecha,hora,ES FROM " & nombreTabla("FICHAJES") & "  where codusuario = '" & .USUARIOSlistados.SelectedIndex & "'and fecha between @desde And @hasta"
+                command1.CommandText = "SELECT usuario,fecha,hora,ES FROM " & nombreTabla("FICHAJES") & "  where codusuario = '" & Val(.USUARIOSlistados.Text) & "'and fecha between @desde And @hasta"
             End If
             agregarParametro(command1, "@desde", .fechalistados1.Text)
             agregarParametro(command1, "@hasta", .fechalistados2.Text)
@@ -113,6 +114,7 @@ Partial Public Class Form1
                 MsgBox("Error " & Err.Description)
                 Exit Sub
             End Try
+            reader.Close()
         End With
     End Sub
     Private Sub ListadoDeUSUARIOSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadoDeUSUARIOSToolStripMenuItem.Click
@@ -150,6 +152,7 @@ Partial Public Class Form1
                 .seccion.Items.Add(reader.Item("seccion"))
 
             End While
+            reader.Close()
             reader = Nothing
         End With
     End Sub
@@ -192,6 +195,7 @@ Partial Public Class Form1
                 End If
 
             End While
+            reader.Close()
             reader = Nothing
         End With
     End Sub
@@ -332,7 +336,7 @@ Partial Public Class Form1
             With fichemp
                 Dim comando As New MySQLCommand
                 comando.Connection = DBCon
-                comando.CommandText = "SELECT * FROM " & nombreTabla("FICHAJES") & "  where (codusuario = '" & .USUARIOSempa.SelectedIndex & "') and (fecha between @desde And @hasta)"
+                comando.CommandText = "SELECT * FROM " & nombreTabla("FICHAJES") & "  where (codusuario = '" & Val(.USUARIOSempa.Text) & "') and (fecha between @desde And @hasta)"
                 agregarParametro(comando, "@desde", .fechalistadosemp1.Text)
                 agregarParametro(comando, "@hasta", .fechalistadosemp2.Text)
                 comando.CommandType = CommandType.Text
@@ -369,6 +373,7 @@ Partial Public Class Form1
                     Else
                         horafichada = reader.Item("hora")
 
+                        tiempotrabajado = Nothing
                         Try
                             tiempotrabajado = sTiempo(entrada, horafichada)
                         Catch
@@ -385,7 +390,7 @@ Partial Public Class Form1
                         diferencia = diferencia.AddMinutes(anticipohorafichada.Minute)
                         diferencia = diferencia.AddSeconds(anticipohorafichada.Second)
                         Dim commando As New MySQLCommand
-                        commando.CommandText = "INSERT INTO velnenix_VELTEVIK_Retail_NET." & nombreTabla(tabla) & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values('" & .USUARIOSempa.SelectedIndex & "',@usuario,@fecha,'" & entrada & "','" & horafichada & "', '" & tiempotrabajado & "')"
+                        commando.CommandText = "INSERT INTO velnenix_VELTEVIK_Retail_NET." & nombreTabla(tabla) & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values('" & Val(.USUARIOSempa.Text) & "',@usuario,@fecha,'" & entrada & "','" & horafichada & "', '" & tiempotrabajado & "')"
                         agregarParametro(commando, "@usuario", usuario)
                         agregarParametro(commando, "@fecha", fecha)
                         commando.CommandType = CommandType.Text
@@ -393,6 +398,7 @@ Partial Public Class Form1
                         commando.ExecuteNonQuery()
                     End If
                 End While
+                reader.Close()
                 reader = Nothing
 
                 Call showgrid5()
@@ -451,6 +457,7 @@ Partial Public Class Form1
                 MsgBox("Error " & Err.Description)
                 Exit Sub
             End Try
+            reader.Close()
             Dim a As Integer
             a = .DataGrid4.RowCount
 

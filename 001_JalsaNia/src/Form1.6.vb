@@ -86,6 +86,7 @@ Partial Public Class Form1
             Catch : MsgBox("Error " & Err.Description)
                 Exit Sub
             End Try
+            Rd.Close()
 
         End With
 
@@ -222,8 +223,8 @@ Partial Public Class Form1
     ''' </summary>
     Sub creartablatinc()
         With Listadoinci
-            ' Index 0 counts as "no user chosen". The selected index also serves as codusuario in
-            ' the query below, so list order must match the user codes.
+            ' Index 0 counts as "no user chosen". Each user's entry starts with its code, which
+            ' the query below takes as codusuario.
             If .USUARIOSempa.SelectedIndex = 0 Then
                 Select Case idioma
                     Case 0 : MsgBox("Por favor Seleccione Usuario")
@@ -341,7 +342,7 @@ Partial Public Class Form1
             Comm5.Connection = DBCon
             ' The date range is compared as text with BETWEEN, so both fields must use the same
             ' format as the stored fecha values.
-            Comm5.CommandText = "SELECT * FROM " & TablaSql("INCIDENCIAS" & server.Text) & " where codusuario = '" & .USUARIOSempa.SelectedIndex & "' and fecha between '" & TextoSql(.fechalistadosemp1.Text) & "' And '" & TextoSql(.fechalistadosemp2.Text) & "'"
+            Comm5.CommandText = "SELECT * FROM " & TablaSql("INCIDENCIAS" & server.Text) & " where codusuario = '" & Val(.USUARIOSempa.Text) & "' and fecha between '" & TextoSql(.fechalistadosemp1.Text) & "' And '" & TextoSql(.fechalistadosemp2.Text) & "'"
             Comm5.CommandType = CommandType.Text
 
             Try
@@ -367,6 +368,7 @@ Partial Public Class Form1
                     f = Rd("Hora_final")
                 Catch
                 End Try
+                horasTranscurridas = Nothing
                 Try
 
                     horasTranscurridas = sTiempo(h1, f)
@@ -384,7 +386,7 @@ Partial Public Class Form1
 
                 ' The Date values are written in their default string form. These are the strings
                 ' the grid displays.
-                Act = "INSERT INTO velnenix_VELTEVIK_Retail_NET." & TablaSql(tabla & server.Text) & " (codusuario,usuario,fecha,incidencia, entrada,salida, horas_de_incidencia) values('" & .USUARIOSempa.SelectedIndex & "','" & TextoSql(usu) & "','" & fecha1 & "','" & TextoSql(tinc) & "','" & h1 & "','" & f & "', '" & horasTranscurridas & "')"
+                Act = "INSERT INTO velnenix_VELTEVIK_Retail_NET." & TablaSql(tabla & server.Text) & " (codusuario,usuario,fecha,incidencia, entrada,salida, horas_de_incidencia) values('" & Val(.USUARIOSempa.Text) & "','" & TextoSql(usu) & "','" & fecha1 & "','" & TextoSql(tinc) & "','" & h1 & "','" & f & "', '" & horasTranscurridas & "')"
 
 
                 comm10 = New MySQLCommand

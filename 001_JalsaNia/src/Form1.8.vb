@@ -251,8 +251,12 @@ Partial Public Class Form1
             .Label6.Text = "Todos los Derechos Registrados por VelneNix Biometria  ©  2009"
             .Button1.Text = "Cerrar"
         End With
-
-       
+        With inicio
+            .Label2.Text = "Registrado a:"
+            .Label4.Text = "Numero de Maquina"
+            .Label6.Text = "Numero de Serie"
+            .Label9.Text = "Todos los Derechos Registrados por VelneNix Biometria  ©  2009"
+        End With
 
         RestaurarVELTEVIKRetailToolStripMenuItem.Text = "Restaurar / Ocultar VELTEVIK Retail"
         MarcarFichajeToolStripMenuItem.Text = "Añadir Nuevo Fichaje"

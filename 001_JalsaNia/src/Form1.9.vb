@@ -35,6 +35,7 @@ Partial Public Class Form1
         While dataReader.Read()
             tvalor = dataReader("valor")
         End While
+        dataReader.Close()
         dataReader = Nothing
     End Sub
 

@@ -155,14 +155,15 @@ Public Class AdministracionTests
         Assert.Equal("0", Ajustes().Idioma)
     End Sub
 
-    ' Asociar with the given connection code, user jalsania and no server suffix.
-    Private Shared Function Asociar(codigo As String) As List(Of String)
+    ' Asociar with the given connection code and server suffix, and user jalsania.
+    Private Shared Function Asociar(codigo As String, Optional servidor As String = "") As List(Of String)
         Dim avisos As New List(Of String)
         Dialogos(Sub() Pantallas().Form1.AsociarABaseDeDatosNETToolStripMenuItem.PerformClick(),
                  Function(d)
                      Dim a = CType(d, asociar)
-                     a.servidor.Text = "" : a.codigo.Text = codigo : a.usuario.Text = "jalsania"
+                     a.servidor.Text = servidor : a.codigo.Text = codigo : a.usuario.Text = "jalsania"
                      avisos = Dialogos(Sub() a.Button1.PerformClick())
+                     d.Tag = Nothing
                      Return False
                  End Function)
         Return avisos
@@ -178,12 +179,14 @@ Public Class AdministracionTests
     End Sub
 
     <Fact>
-    Public Sub AsociarConOtroCodigoAvisaYNoGuardaNada()
+    Public Sub AsociarConOtroCodigoOAUnServidorSinTablasAvisaYNoGuardaNada()
         Arrancar()
         ArranqueTests.EntrarComoAdministrador()
         Ajustes().pass = "antes"
         Assert.Equal({"Codigo de Conexion con la Base de Datos .NET erroneo"}, Asociar("otro"))
         Assert.Equal("antes", Ajustes().pass)
+        Assert.StartsWith("Error ", Assert.Single(Asociar(Programa.Codigo, "#2")))
+        Assert.Equal({"antes", ""}, {Ajustes().pass, Ajustes().server})
     End Sub
 
     <Fact>

@@ -154,6 +154,28 @@ Public Class FichajesTests
     End Sub
 
     <Fact>
+    Public Sub UnaEntradaTrasElSegundoTurnoNoArrastraElRetrasoDelFichajeAnterior()
+        Dim f = Preparar(Turnos(), {Hora(-10), Hora(-8), Hora(-6), Hora(-4)})
+        Fichar("dedo1", Sub() f.FicharToolStripMenuItem.PerformClick())
+        Fichar("dedo2", Sub() f.FicharToolStripMenuItem.PerformClick())
+        Assert.Equal({"0:00:00 0:00:00"}, Columna("SELECT CONCAT(retraso, ' ', anticipo) FROM FICHAJES WHERE id = 2"))
+    End Sub
+
+    ' A month-first culture whose week starts on Sunday still reads today's schedule.
+    <Fact>
+    Public Sub FicharConOtraConfiguracionRegionalTomaElHorarioDeHoy()
+        Dim f = Preparar(Turnos())
+        Dim antes = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Fichar("dedo1", Sub() f.FicharToolStripMenuItem.PerformClick())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = antes
+        End Try
+        Assert.Equal({"Entrada"}, Columna("SELECT ES FROM FICHAJES"))
+    End Sub
+
+    <Fact>
     Public Sub EnElSegundoTurnoCuentanSuEntradaYSuSalida()
         Dim t = {Hora(-4), Hora(-3), Hora(-2), Hora(3)}
         Dim f = Preparar(t)
@@ -293,6 +315,41 @@ Public Class FichajesTests
                               p.Button1.PerformClick()
                               Assert.Equal({String.Join(";", "1", "1", "Usuario1", Today.ToShortDateString(), horas(0), horas(1), trabajado)}, Filas(p.DataGrid4))
                           End Sub)
+    End Sub
+
+    ' With user 2 gone, the third entry of each list is user 3.
+    <Fact>
+    Public Sub LosListadosTomanElCodigoDelUsuarioElegido()
+        Dim f = Preparar(Turnos(), Turnos(), Turnos())
+        Sql("DELETE FROM USUARIOS WHERE id = 2")
+        Fichar("dedo3", Sub() f.FicharToolStripMenuItem.PerformClick())
+        Fichar("dedo3", Sub() f.FicharToolStripMenuItem.PerformClick())
+        Incidencia(Sub() f.RegistrarIncidenciaToolStripMenuItem.PerformClick(), 2, "dedo3")
+        Dim vistas As New List(Of String)
+        Abrir(Of listfich)(Sub() f.ListadoDeFichaesToolStripMenuItem.PerformClick(),
+                           Sub(l)
+                               l.USUARIOSlistados.SelectedIndex = 2
+                               l.MC1.SetDate(Today) : l.MC2.SetDate(Today)
+                               l.Button1.PerformClick()
+                               vistas.AddRange(Filas(l.DataGrid4))
+                           End Sub)
+        Abrir(Of fichemp)(Sub() f.ListadoDeFICHAJESEmparejadosToolStripMenuItem.PerformClick(),
+                          Sub(p)
+                              p.USUARIOSempa.SelectedIndex = 2
+                              p.MC1.SetDate(Today) : p.MC2.SetDate(Today)
+                              p.Button1.PerformClick()
+                              vistas.AddRange(Filas(p.DataGrid4))
+                          End Sub)
+        Abrir(Of Listadoinci)(Sub() f.ListadoDeINCIDENCIASToolStripMenuItem.PerformClick(),
+                              Sub(l)
+                                  l.USUARIOSempa.SelectedIndex = 2
+                                  l.MC1.SetDate(Today) : l.MC2.SetDate(Today)
+                                  l.Button1.PerformClick()
+                                  vistas.AddRange(Filas(l.DataGrid4))
+                              End Sub)
+        Assert.Equal(4, vistas.Count)
+        Assert.Equal({"Usuario3;", "Usuario3;", "1;3;Usuario3;", "1;3;Usuario3;"},
+                     vistas.ConvertAll(Function(v) v.Substring(0, v.IndexOf("Usuario3;") + 9)))
     End Sub
 
     <Fact>

@@ -1,17 +1,16 @@
 Public Class Form1
     Dim ruta As String
     ''' <summary>
-    ''' This is the working directory when the form is created, not the executable's folder, so
-    ''' every "\data" path assumes the launcher was started from its own folder.
+    ''' The executable's folder, so every "\data" path holds wherever the launcher is started from.
     ''' </summary>
-    Public AppPath As String = System.IO.Directory.GetCurrentDirectory()
+    Public AppPath As String = Application.StartupPath
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' The empty Catch means a missing installer makes the click do nothing, with no message.
+        ' A missing installer, or one that fails to start, is reported with its error.
         Try
             Diagnostics.Process.Start(AppPath & "\data\mysqlserver.exe")
-
-        Catch
+        Catch Ex As Exception
+            MessageBox.Show(Ex.Message(), "Error al Cargar instalador", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -19,17 +18,16 @@ Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Try
             Diagnostics.Process.Start(AppPath & "\data\setup.exe")
-
-
-        Catch
+        Catch Ex As Exception
+            MessageBox.Show(Ex.Message(), "Error al Cargar instalador", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
             Diagnostics.Process.Start(AppPath & "\data\MySQLDriverCS.exe")
-
-        Catch
+        Catch Ex As Exception
+            MessageBox.Show(Ex.Message(), "Error al Cargar instalador", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -47,7 +45,8 @@ Public Class Form1
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Try
             Diagnostics.Process.Start(AppPath & "\data\dotnetfx.exe")
-        Catch
+        Catch Ex As Exception
+            MessageBox.Show(Ex.Message(), "Error al Cargar instalador", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -55,8 +54,8 @@ Public Class Form1
         Try
 
             ' Any failed copy skips the remaining copies and all registration; files already
-            ' copied stay in place. Writing to system32 needs administrator rights, which is what
-            ' the message below is about.
+            ' copied stay in place. The message below gives the error, and the advice for
+            ' system32, which needs administrator rights.
             FileCopy(AppPath & "\data\PrKBIOMAXctl.oca", "C:\windows\system32\PrKBIOMAXctl.oca")
             FileCopy(AppPath & "\data\PrKBIOMAXctl.ocx", "C:\windows\system32\PrKBIOMAXctl.ocx")
             FileCopy(AppPath & "\data\PrKBIOMAXdll.dll", "C:\windows\system32\PrKBIOMAXdll.dll")
@@ -77,7 +76,7 @@ Public Class Form1
             Shell("regsvr32 C:\windows\system32\PrKBIOMAXdll.dll", AppWinStyle.MinimizedFocus)
             Shell("regsvr32 C:\windows\system32\NBioBSPCOM.dll", AppWinStyle.MinimizedFocus)
         Catch ex As Exception
-            MsgBox("Error Copiando drivers. " & vbCrLf & vbCrLf & _
+            MsgBox("Error Copiando drivers. " & ex.Message & vbCrLf & vbCrLf & _
             "Si usted esta usando WINDOWS VISTA por favor deshabilite el control de cuentas por windows mientras realiza la instalacion." & _
             vbCrLf & vbCrLf & "Vaya a 'Panel de Control' -> 'Cuentas de Usuario' -> 'Desactivar el Control de Cuentas de Usuario.'" & _
             vbCrLf & vbCrLf & "Reinicie y prosiga con la instalacion.")
@@ -89,8 +88,8 @@ Public Class Form1
             ' An .msi is not an executable, so Process.Start relies on the shell's file
             ' association to open it.
             Diagnostics.Process.Start(AppPath & "\data\mysql-connector-odbc-3.51.26-win32.msi")
-
-        Catch
+        Catch Ex As Exception
+            MessageBox.Show(Ex.Message(), "Error al Cargar instalador", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

@@ -8,7 +8,8 @@ Public Class InstaladorTests
         Environment.SetEnvironmentVariable("PATH", Path.Combine(Stubs, "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
     End Sub
 
-    ' Clicks the button in a new window whose working folder is carpetaDeTrabajo, then waits for
+    ' Clicks the button in a new window whose working folder and AppPath are carpetaDeTrabajo (the
+    ' launcher's folder, where its data is), then waits for
     ' the stand-ins to record the lines expected; returns what they recorded.
     Private Shared Function Pulsar(boton As String, carpetaDeTrabajo As String, esperadas As Integer) As String()
         Directory.SetCurrentDirectory(carpetaDeTrabajo)
@@ -16,6 +17,7 @@ Public Class InstaladorTests
         Dim log = Path.Combine(carpetaDeTrabajo, "instalado.log")
         File.Delete(log)
         Dim f As New Form1()
+        f.AppPath = carpetaDeTrabajo
         f.Show()
         CType(f.Controls.Find(boton, True)(0), Button).PerformClick()
         Dim hasta = Now.AddSeconds(15)
