@@ -13,7 +13,7 @@ if ! mariadb-admin --socket="$D/mysqld.sock" ping >/dev/null 2>&1; then
     --lower-case-table-names=1 >"$D/mysqld.err" 2>&1 &
   for i in $(seq 60); do mariadb-admin --socket="$D/mysqld.sock" ping >/dev/null 2>&1 && break; sleep 1; done
 fi
-# The user of My.Settings.id_usu, with the password literal of Form1.2.vb.
+# The user of My.Settings.id_usu, with the password literal of Form1.Arranque.vb.
 for h in localhost %; do
   mariadb --socket="$D/mysqld.sock" -e "CREATE USER IF NOT EXISTS 'jalsania'@'$h' IDENTIFIED BY 'YOUR_DB_PASSWORD';
     GRANT ALL ON \`velnenix_VELTEVIK_Retail_NET\`.* TO 'jalsania'@'$h';"
