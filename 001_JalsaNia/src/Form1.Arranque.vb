@@ -388,7 +388,7 @@ INICIO_APLI:
         Dim humm As String
         Dim ID As String
 
-        humm = NSDK.NDSK_GetHuella()
+        humm = NSDK.NSDK_GetHuella()
 
         ID = UserIdentify(humm)
 
@@ -397,7 +397,7 @@ INICIO_APLI:
 
 
     Public Function UserIdentify(ByVal sUserFIR As String) As String
-        Dim idd As String = NSDK.NDSK_IdentifyUser(sUserFIR, 5)
+        Dim idd As String = NSDK.NSDK_IdentifyUser(sUserFIR, 5)
         Dim personal As String
 
         If idd <> "" Then

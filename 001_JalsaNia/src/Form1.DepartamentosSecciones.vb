@@ -348,7 +348,7 @@ Partial Public Class Form1
         tipo = "Comprobacion"
         Dim res1 As String
         Dim retorno As String
-        retorno = NSDK.NDSK_GetHuella()
+        retorno = NSDK.NSDK_GetHuella()
         res1 = UserIdentify(retorno)
 
 

@@ -79,7 +79,7 @@ Partial Class Form1
         Me.pwa1 = New System.Windows.Forms.TextBox
         Me.pwa2 = New System.Windows.Forms.TextBox
         Me.pwu2 = New System.Windows.Forms.TextBox
-        Me.pwy1 = New System.Windows.Forms.TextBox
+        Me.pwu1 = New System.Windows.Forms.TextBox
         Me.Button4 = New System.Windows.Forms.Button
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label5 = New System.Windows.Forms.Label
@@ -492,7 +492,7 @@ Partial Class Form1
         Me.GroupBox3.Controls.Add(Me.Label5)
         Me.GroupBox3.Controls.Add(Me.Label4)
         Me.GroupBox3.Controls.Add(Me.Button4)
-        Me.GroupBox3.Controls.Add(Me.pwy1)
+        Me.GroupBox3.Controls.Add(Me.pwu1)
         Me.GroupBox3.Controls.Add(Me.pwu2)
         Me.GroupBox3.Controls.Add(Me.pwa2)
         Me.GroupBox3.Controls.Add(Me.pwa1)
@@ -532,15 +532,15 @@ Partial Class Form1
         Me.pwu2.Size = New System.Drawing.Size(152, 20)
         Me.pwu2.TabIndex = 5
         Me.pwu2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
-        'pwy1
-        Me.pwy1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.pwy1.ForeColor = System.Drawing.Color.Black
-        Me.pwy1.Location = New System.Drawing.Point(216, 45)
-        Me.pwy1.Name = "pwy1"
-        Me.pwy1.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
-        Me.pwy1.Size = New System.Drawing.Size(152, 20)
-        Me.pwy1.TabIndex = 6
-        Me.pwy1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        'pwu1
+        Me.pwu1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.pwu1.ForeColor = System.Drawing.Color.Black
+        Me.pwu1.Location = New System.Drawing.Point(216, 45)
+        Me.pwu1.Name = "pwu1"
+        Me.pwu1.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.pwu1.Size = New System.Drawing.Size(152, 20)
+        Me.pwu1.TabIndex = 6
+        Me.pwu1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         'Button4
         Me.Button4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button4.ForeColor = System.Drawing.Color.Black

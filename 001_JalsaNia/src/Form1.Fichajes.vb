@@ -28,7 +28,7 @@ Partial Public Class Form1
 
         If tipo = "Comprobando" Then
         Else
-            Dim prejecta As String
+            Dim diasemana As String
             Dim horario As String
             Dim pos1, pos2 As DateTime
 
@@ -97,7 +97,7 @@ Partial Public Class Form1
                 fecha = Now.Date
                 ' Weekday counts from Monday (1, the l columns), whatever the machine's
                 ' regional setting.
-                prejecta = Weekday(fecha, FirstDayOfWeek.Monday)
+                diasemana = Weekday(fecha, FirstDayOfWeek.Monday)
                 queryCommand7 = New MySQLCommand
                 queryCommand7.Connection = DBCon
                 queryCommand7.CommandText = "SELECT * FROM " & SqlTabla("HORARIOS" & server.Text) & "  where id = '" & SqlTexto(horario) & "'"
@@ -106,7 +106,7 @@ Partial Public Class Form1
                 Dim ent1, sal1, ent2, sal2, horlabor As String
                 ' If several schedule rows match, the last one read supplies the times.
                 While reader2.Read
-                    Select Case prejecta
+                    Select Case diasemana
                         Case 1
                             ent1 = reader2("lhe1")
                             sal1 = reader2("lhs1")
@@ -343,7 +343,7 @@ Partial Public Class Form1
         textcompro.Text = ""
         tipo = "Fichaje"
         Dim Sal As String
-        Dim Icad As String = NSDK.NDSK_GetHuella
+        Dim Icad As String = NSDK.NSDK_GetHuella
         Sal = UserIdentify(Icad)
 
     End Sub
@@ -401,7 +401,7 @@ Partial Public Class Form1
         textcompro.Text = ""
         tipo = "Incidencia"
         Dim Sal As String
-        Dim Icad As String = NSDK.NDSK_GetHuella
+        Dim Icad As String = NSDK.NSDK_GetHuella
         Sal = UserIdentify(Icad)
 
     End Sub

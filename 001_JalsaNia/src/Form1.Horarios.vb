@@ -23,36 +23,36 @@ Partial Public Class Form1
     Sub insertnhorario()
 
         ' Each day flag stays 0 unless its box is checked, so only 0 or 1 is written.
-        Dim labor1, labor2, laboma1, laboma2, laboxv1, laboxv2, laboju1 As Integer
+        Dim llu, llm, llx, llj, llv, lls, lld As Integer
 
         With Nhorario
 
             If Nhorario.labo_0.Checked = True Then
-                labor1 = 1
+                llu = 1
             End If
 
             If Nhorario.labo_1.Checked = True Then
-                labor2 = 1
+                llm = 1
             End If
 
             If Nhorario.labo_2.Checked = True Then
-                laboma1 = 1
+                llx = 1
             End If
 
             If Nhorario.labo_3.Checked = True Then
-                laboma2 = 1
+                llj = 1
             End If
 
             If Nhorario.labo_4.Checked = True Then
-                laboxv1 = 1
+                llv = 1
             End If
 
             If Nhorario.labo_5.Checked = True Then
-                laboxv2 = 1
+                lls = 1
             End If
 
             If Nhorario.labo_6.Checked = True Then
-                laboju1 = 1
+                lld = 1
             End If
 
             ' The values must follow the column list: four times and then the day flag, in the
@@ -62,37 +62,37 @@ Partial Public Class Form1
             EscaparTexto(.hsal1_0.Text) & "','" & _
             EscaparTexto(.hentr2_0.Text) & "','" & _
             EscaparTexto(.hsal2_0.Text) & "','" & _
-            labor1 & "','" & _
+            llu & "','" & _
             EscaparTexto(.hentr1_1.Text) & "','" & _
             EscaparTexto(.hsal1_1.Text) & "','" & _
             EscaparTexto(.hentr2_1.Text) & "','" & _
              EscaparTexto(.hsal2_1.Text) & "','" & _
-            labor2 & "','" & _
+            llm & "','" & _
             EscaparTexto(.hentr1_2.Text) & "','" & _
              EscaparTexto(.hsal1_2.Text) & "','" & _
              EscaparTexto(.hentr2_2.Text) & "','" & _
              EscaparTexto(.hsal2_2.Text) & "','" & _
-             laboma1 & "','" & _
+             llx & "','" & _
              EscaparTexto(.hentr1_3.Text) & "','" & _
              EscaparTexto(.hsal1_3.Text) & "','" & _
              EscaparTexto(.hentr2_3.Text) & "','" & _
              EscaparTexto(.hsal2_3.Text) & "','" & _
-             laboma2 & "','" & _
+             llj & "','" & _
              EscaparTexto(.hentr1_4.Text) & "','" & _
              EscaparTexto(.hsal1_4.Text) & "','" & _
              EscaparTexto(.hentr2_4.Text) & "','" & _
              EscaparTexto(.hsal2_4.Text) & "','" & _
-             laboxv1 & "','" & _
+             llv & "','" & _
              EscaparTexto(.hentr1_5.Text) & "','" & _
              EscaparTexto(.hsal1_5.Text) & "','" & _
              EscaparTexto(.hentr2_5.Text) & "','" & _
              EscaparTexto(.hsal2_5.Text) & "','" & _
-             laboxv2 & "','" & _
+             lls & "','" & _
              EscaparTexto(.hentr1_6.Text) & "','" & _
              EscaparTexto(.hsal1_6.Text) & "','" & _
              EscaparTexto(.hentr2_6.Text) & "','" & _
              EscaparTexto(.hsal2_6.Text) & "','" & _
-             laboju1 & "')"
+             lld & "')"
 
 
             Dim command As New MySQLCommand
@@ -525,7 +525,7 @@ Partial Public Class Form1
 
 
         Dim resultadoIdentificacion As String
-        Dim huella As String = NSDK.NDSK_GetHuella()
+        Dim huella As String = NSDK.NSDK_GetHuella()
         resultadoIdentificacion = UserIdentify(huella)
 
     End Sub

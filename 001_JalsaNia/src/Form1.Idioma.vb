@@ -9,7 +9,7 @@ Partial Public Class Form1
 
         Dim ok As String
         Dim dataString As String
-        dataString = NSDK.NDSK_GetHuella()
+        dataString = NSDK.NSDK_GetHuella()
         ok = UserIdentify(dataString)
 
     End Sub
@@ -532,7 +532,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        If pwa1.Text = pwa2.Text And pwy1.Text = pwu2.Text Then
+        If pwa1.Text = pwa2.Text And pwu1.Text = pwu2.Text Then
             My.Settings.Cod_usu = pwu2.Text
             My.Settings.Cod_admin = pwa1.Text
             pass_Ad.Text = pwa2.Text
@@ -595,7 +595,7 @@ Partial Public Class Form1
     Private Sub CambiarCodigosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CambiarCodigosToolStripMenuItem.Click
         pwa1.Text = pass_Ad.Text
         pwa2.Text = pass_Ad.Text
-        pwy1.Text = pass_usu.Text
+        pwu1.Text = pass_usu.Text
         pwu2.Text = pass_usu.Text
         GroupBox3.Visible = True
 

@@ -62,7 +62,7 @@ Partial Public Class Form1
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Button4 As System.Windows.Forms.Button
-    Friend WithEvents pwy1 As System.Windows.Forms.TextBox
+    Friend WithEvents pwu1 As System.Windows.Forms.TextBox
     Friend WithEvents pwu2 As System.Windows.Forms.TextBox
     Friend WithEvents pwa2 As System.Windows.Forms.TextBox
     Friend WithEvents pwa1 As System.Windows.Forms.TextBox

@@ -27,18 +27,18 @@ Module NSDK
     End Function
 
     ' One capture, as text.
-    Public Function NDSK_GetHuella() As String
+    Public Function NSDK_GetHuella() As String
         Return lector.Capturar()
     End Function
 
     ' The enrolled id that matches the capture, "" for none.
-    Public Function NDSK_IdentifyUser(ByVal huella As String, ByVal nivel As Integer) As String
+    Public Function NSDK_IdentifyUser(ByVal huella As String, ByVal nivel As Integer) As String
         Return huellas.Identificar(huella)
     End Function
 
     ' Enrols the finger presented under the user's code and saves the loaded file.
     Public Function NSDK_Enroll(ByVal id As String) As Boolean
-        Dim huella As String = NDSK_GetHuella()
+        Dim huella As String = NSDK_GetHuella()
         If huella = "" Then Return False
         huellas.Agregar(id, huella)
         huellas.Guardar(archivoDB)

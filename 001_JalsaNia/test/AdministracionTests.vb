@@ -84,7 +84,7 @@ Public Class AdministracionTests
         Reiniciar()
         Dim f = Pantallas().Form1
         Assert.True(f.GroupBox3.Visible)
-        f.pwa1.Text = "jefe" : f.pwa2.Text = "jefe" : f.pwy1.Text = "caja" : f.pwu2.Text = "caja"
+        f.pwa1.Text = "jefe" : f.pwa2.Text = "jefe" : f.pwu1.Text = "caja" : f.pwu2.Text = "caja"
         Assert.Equal({"Memorizado"}, Dialogos(Sub() f.Button4.PerformClick()))
         Assert.Equal({"jefe", "caja"}, {Ajustes().Cod_admin, Ajustes().Cod_usu})
         Assert.False(f.GroupBox3.Visible)
@@ -92,7 +92,7 @@ Public Class AdministracionTests
         f.Button3.PerformClick()
         f.CambiarCodigosToolStripMenuItem.PerformClick()
         Assert.True(f.GroupBox3.Visible)
-        Assert.Equal({"jefe", "caja"}, {f.pwa1.Text, f.pwy1.Text})
+        Assert.Equal({"jefe", "caja"}, {f.pwa1.Text, f.pwu1.Text})
     End Sub
 
     <Fact>
