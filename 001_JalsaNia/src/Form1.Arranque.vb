@@ -103,9 +103,9 @@ INICIO_APLI:
         If Val(tvalor) < Val(versionbd) Then
             Select Case idioma
                 Case 0
-                    MsgBox("Por actualizacion de version de VELTEVIK es preciso actualizar la base de datos." & Chr(13) & Chr(10) & "Este proceso se realizará automaticamente.", MsgBoxStyle.Exclamation)
+                    MsgBox("Por actualizacion de version de VELTEVIK es preciso actualizar la base de datos." & vbCrLf & "Este proceso se realizará automaticamente.", MsgBoxStyle.Exclamation)
                 Case 1
-                    MsgBox("For updated version of the VELTEVIK is necessary to update the database." & Chr(13) & Chr(10) & "This will happen automatically.", MsgBoxStyle.Exclamation)
+                    MsgBox("For updated version of the VELTEVIK is necessary to update the database." & vbCrLf & "This will happen automatically.", MsgBoxStyle.Exclamation)
             End Select
 
 
@@ -231,7 +231,7 @@ INICIO_APLI:
         bd = "DCPR"
         usu = "root"
 
-        DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
+        DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", "3306").AsString)
 
         Try
 
@@ -243,9 +243,9 @@ INICIO_APLI:
         Catch myerror As MySQLException
             Select Case idioma
                 Case 0
-                    MsgBox("No se creo la base de datos." & Chr(13) & Chr(10) & myerror.Message.ToString)
+                    MsgBox("No se creo la base de datos." & vbCrLf & myerror.Message)
                 Case 1
-                    MsgBox("Database Not Builded" & Chr(13) & Chr(10) & myerror.Message.ToString)
+                    MsgBox("Database Not Builded" & vbCrLf & myerror.Message)
             End Select
             connect = False
 
@@ -300,7 +300,7 @@ INICIO_APLI:
         usu = "root"
         ID_USU.Text = usua_W
 
-        DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
+        DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", "3306").AsString)
         Try
 
             DBCon.Open()
@@ -308,9 +308,9 @@ INICIO_APLI:
         Catch myerror As MySQLException
             Select Case idioma
                 Case 0
-                    MsgBox("No se creo la base de datos." & Chr(13) & Chr(10) & myerror.Message.ToString)
+                    MsgBox("No se creo la base de datos." & vbCrLf & myerror.Message)
                 Case 1
-                    MsgBox("Database Not Builded" & Chr(13) & Chr(10) & myerror.Message.ToString)
+                    MsgBox("Database Not Builded" & vbCrLf & myerror.Message)
             End Select
             CrearBD.ShowDialog()
             connect = False
@@ -385,12 +385,8 @@ INICIO_APLI:
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         textcompro.Text = ""
-        Dim humm As String
-        Dim ID As String
 
-        humm = NSDK.NSDK_GetHuella()
-
-        ID = UserIdentify(humm)
+        UserIdentify(NSDK.NSDK_GetHuella())
 
     End Sub
 
@@ -398,11 +394,8 @@ INICIO_APLI:
 
     Public Function UserIdentify(ByVal sUserFIR As String) As String
         Dim idd As String = NSDK.NSDK_IdentifyUser(sUserFIR, 5)
-        Dim personal As String
 
         If idd <> "" Then
-
-            idd = idd
 
 
             idd = Strings.Right(idd, 4)
@@ -435,9 +428,7 @@ INICIO_APLI:
             dataReader = Nothing
 
 
-            personal = tipo
-
-            Select Case personal
+            Select Case tipo
                 Case "Comprobacion"
                     GroupBox1.Visible = True
                 Case "Fichaje"

@@ -56,14 +56,14 @@ Partial Public Class Form1
             "TIPOS_INCIDENCIA" & s & " (id INT PRIMARY KEY, descripcion VARCHAR(100))", _
             "CONFIGURACION" & s & " (id INT PRIMARY KEY, valor VARCHAR(100))"}
         Try
-            Dim con As New MySQLConnection(New MySQLConnectionString(My.Settings.host, "", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
+            Dim con As New MySQLConnection(New MySQLConnectionString(My.Settings.host, "", ID_USU.Text, "YOUR_DB_PASSWORD", "3306").AsString)
             con.Open()
             Dim command As New MySQLCommand
             command.Connection = con
             command.CommandText = "CREATE DATABASE IF NOT EXISTS velnenix_VELTEVIK_Retail_NET"
             command.ExecuteNonQuery()
             con.Close()
-            DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", CStr(3306)).AsString)
+            DBCon = New MySQLConnection(New MySQLConnectionString(My.Settings.host, "velnenix_VELTEVIK_Retail_NET", ID_USU.Text, "YOUR_DB_PASSWORD", "3306").AsString)
             DBCon.Open()
             For Each tabla As String In tablas
                 command = New MySQLCommand

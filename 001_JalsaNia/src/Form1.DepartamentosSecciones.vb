@@ -30,7 +30,6 @@ Partial Public Class Form1
         altausuario.seccionalta.SelectedIndex = 0
         Dim dr As IDataReader
         Dim cmd As New MySQLCommand
-        Dim i As Integer
 
         cmd.Connection = DBCon
         '////////// CONSULTA // Recoger datos de la consulta
@@ -70,7 +69,6 @@ Partial Public Class Form1
         '//////////////////////////////////////////
 
 
-        Dim i As Integer
 
 
     End Sub
@@ -96,7 +94,6 @@ Partial Public Class Form1
 
         Dim dr As IDataReader
         Dim cmd As New MySQLCommand
-        Dim i As Integer
 
         cmd.Connection = DBCon
         '////////// CONSULTA // Recoger datos de la consulta
@@ -176,12 +173,7 @@ Partial Public Class Form1
         cmd.Connection = DBCon
         cmd.CommandText = "SELECT * FROM DEPARTAMENTOS" & server.Text
         cmd.CommandType = CommandType.Text
-        Dim command As MySQLCommand
-
-        command = New MySQLCommand
-        command.Connection = DBCon
-        command = cmd
-        Dim adapter As New MySQLDataAdapter(command)
+        Dim adapter As New MySQLDataAdapter(cmd)
         Dim dataset As New DataSet()
         adapter.Fill(dataset)
         departamentos.DataGrid2.DataSource = dataset.Tables(0).DefaultView
@@ -193,12 +185,7 @@ Partial Public Class Form1
         cmd.Connection = DBCon
         cmd.CommandText = "SELECT * FROM SECCIONES" & server.Text & " where ndepartamento = " & SECCIONES.depsec.SelectedIndex
         cmd.CommandType = CommandType.Text
-        Dim command As MySQLCommand
-
-        command = New MySQLCommand
-        command.Connection = DBCon
-        command = cmd
-        Dim adapter As New MySQLDataAdapter(command)
+        Dim adapter As New MySQLDataAdapter(cmd)
         Dim dataset As New DataSet()
         Try
             adapter.Fill(dataset)
@@ -296,7 +283,6 @@ Partial Public Class Form1
 
         Dim dr As IDataReader
         Dim cmd As New MySQLCommand
-        Dim i As Integer
 
         cmd.Connection = DBCon
         '////////// CONSULTA // Recoger datos de la consulta
@@ -346,10 +332,7 @@ Partial Public Class Form1
     Private Sub ComprobacionDeHuellasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComprobacionDeHuellasToolStripMenuItem.Click
         textcompro.Text = ""
         tipo = "Comprobacion"
-        Dim res1 As String
-        Dim retorno As String
-        retorno = NSDK.NSDK_GetHuella()
-        res1 = UserIdentify(retorno)
+        UserIdentify(NSDK.NSDK_GetHuella())
 
 
     End Sub

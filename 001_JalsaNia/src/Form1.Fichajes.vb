@@ -30,7 +30,6 @@ Partial Public Class Form1
         Else
             Dim diasemana As String
             Dim horario As String
-            Dim pos1, pos2 As DateTime
 
             Dim df, coment As String
             Dim MySQLCmd As MySQLCommand
@@ -60,8 +59,8 @@ Partial Public Class Form1
             ' row flips DF only once: d becomes f (exit) and f becomes d (entry). With no row,
             ' or any other DF value, Estado keeps its previous value and coment stays empty.
             While reader.Read
-                horario = (reader("horario"))
-                df = (reader("df"))
+                horario = reader("horario")
+                df = reader("df")
 
                 If df = "d" Then
                     coment = "Salida"
@@ -164,30 +163,22 @@ Partial Public Class Form1
                     Case "Entrada"
                         If hora < sal1 Then
                             If hora > ent1 Then 'entrada1
-                                pos1 = ent1
-                                pos2 = sTiempo(pos1, hora)
-                                retraso = pos2
+                                retraso = sTiempo(ent1, hora)
                                 anticipo = "00:00"
                             Else ''anticipo
-                                pos1 = ent1
-                                pos2 = sTiempo(hora, pos1)
                                 retraso = "00:00"
-                                anticipo = pos2
+                                anticipo = sTiempo(hora, ent1)
                             End If 'FIN entrada1
 
                         Else
                             ' An entry at or after sal2 leaves both at 00:00.
                             If hora < sal2 Then 'descanso entrada 2
                                 If hora > ent2 Then '' entrada2
-                                    pos1 = ent2
-                                    pos2 = sTiempo(pos1, hora)
-                                    retraso = pos2
+                                    retraso = sTiempo(ent2, hora)
                                     anticipo = "00:00"
                                 Else 'descanso entrada 2
-                                    pos1 = ent2
-                                    pos2 = sTiempo(hora, pos1)
                                     retraso = "00:00"
-                                    anticipo = pos2
+                                    anticipo = sTiempo(hora, ent2)
                                 End If
                             Else 'descanso entrada 2
                             End If
@@ -201,28 +192,20 @@ Partial Public Class Form1
                         'ingresar hora anticilada o retrasada
                         If hora < ent2 Then 'salida 1
                             If hora < sal1 Then
-                                pos1 = sal1
-                                pos2 = sTiempo(hora, pos1)
-                                retraso = pos2
+                                retraso = sTiempo(hora, sal1)
                                 anticipo = "00:00"
                             Else 'anticipo
-                                pos1 = sal1
-                                pos2 = sTiempo(pos1, hora)
                                 retraso = "00:00"
-                                anticipo = pos2
+                                anticipo = sTiempo(sal1, hora)
                             End If 'fin salida 1
                         Else
                             If hora > ent2 Then 'descanso salida 2
                                 If hora < sal2 Then '' SALIDA2
-                                    pos1 = sal2
-                                    pos2 = sTiempo(hora, pos1)
-                                    retraso = pos2
+                                    retraso = sTiempo(hora, sal2)
                                     anticipo = "00:00"
                                 Else 'anticipo 2
-                                    pos1 = sal2
-                                    pos2 = sTiempo(pos1, hora)
                                     retraso = "00:00"
-                                    anticipo = pos2
+                                    anticipo = sTiempo(sal2, hora)
                                 End If
                             Else
                             End If
@@ -342,9 +325,7 @@ Partial Public Class Form1
     Private Sub FicharToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FicharToolStripMenuItem.Click
         textcompro.Text = ""
         tipo = "Fichaje"
-        Dim Sal As String
-        Dim Icad As String = NSDK.NSDK_GetHuella
-        Sal = UserIdentify(Icad)
+        UserIdentify(NSDK.NSDK_GetHuella())
 
     End Sub
 
@@ -400,9 +381,7 @@ Partial Public Class Form1
     Public Sub regincidencia()
         textcompro.Text = ""
         tipo = "Incidencia"
-        Dim Sal As String
-        Dim Icad As String = NSDK.NSDK_GetHuella
-        Sal = UserIdentify(Icad)
+        UserIdentify(NSDK.NSDK_GetHuella())
 
     End Sub
 

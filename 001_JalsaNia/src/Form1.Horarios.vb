@@ -267,10 +267,8 @@ Partial Public Class Form1
 
         ' Only a code equal to inicio.nserie.Text reaches the drop.
         If codigo = inicio.nserie.Text Then
-            Dim instxt As String = "Drop database velnenix_VELTEVIK_Retail_NET;"
-
             Dim command As New MySQLCommand
-            command.CommandText = instxt
+            command.CommandText = "Drop database velnenix_VELTEVIK_Retail_NET;"
             command.CommandType = CommandType.Text
             command.Connection = DBCon
             ' The database the program connects to, then the fingerprint file that cmdLoadDB_Click loads.
@@ -524,9 +522,7 @@ Partial Public Class Form1
         tipo = "Fichaje"
 
 
-        Dim resultadoIdentificacion As String
-        Dim huella As String = NSDK.NSDK_GetHuella()
-        resultadoIdentificacion = UserIdentify(huella)
+        UserIdentify(NSDK.NSDK_GetHuella())
 
     End Sub
 

@@ -7,10 +7,7 @@ Partial Public Class Form1
         textcompro.Text = ""
         tipo = "Fichaje"
 
-        Dim ok As String
-        Dim dataString As String
-        dataString = NSDK.NSDK_GetHuella()
-        ok = UserIdentify(dataString)
+        UserIdentify(NSDK.NSDK_GetHuella())
 
     End Sub
 

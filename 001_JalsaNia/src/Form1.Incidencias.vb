@@ -252,9 +252,6 @@ Partial Public Class Form1
             End Try
 
 
-            Dim Fecha As Date = Now
-            Dim fechaF As String = Format(Fecha.Date, "yyyy/mm/dd")
-
             ' The table is created in a fixed schema with an auto-increment id only. The columns
             ' are added one by one below.
             Dim Act As String = "CREATE TABLE `velnenix_VELTEVIK_Retail_NET`." & TablaSql(tabla & server.Text) & " (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
@@ -350,16 +347,14 @@ Partial Public Class Form1
             Catch : MsgBox("Error " & Err.Description)
                 Exit Sub
             End Try
-            Do While Rd.Read( _
-            )
+            Do While Rd.Read()
 
                 usu = Rd("usuaRIO")
                 tinc = Rd("incidencia")
                 fecha1 = Rd("fecha")
                 ' The end time defaults to the current time, cut to minutes by ToShortTimeString.
                 ' An absence with no readable Hora_final is therefore counted up to now.
-                Dim fff As Date = Now()
-                f = fff.ToShortTimeString
+                f = Now.ToShortTimeString
                 h1 = Rd("hora_inicio")
 
                 ' A null Hora_final fails the conversion, and the error is swallowed so the
@@ -427,7 +422,6 @@ Partial Public Class Form1
             objCmd.Connection = DBCon
             objCmd.CommandText = "SELECT * FROM " & TablaSql("temporalinc" & server.Text)
             objCmd.CommandType = CommandType.Text
-            objCmd.Connection = DBCon
 
             objAdapter = New MySQLDataAdapter(objCmd)
             objData = New DataSet()
@@ -457,16 +451,6 @@ Partial Public Class Form1
         With empleinci
 
             .ListBox1.Items.Clear()
-
-            Dim myColHead1 As String = "0,80"
-            Dim myColHead2 As String
-
-
-            Select Case idioma
-                Case 0 : myColHead2 = "Empleado,Incidencia"
-                Case 1 : myColHead2 = "User ,Incidence"
-            End Select
-
 
             With .ListBox1
                 Dim Rd As IDataReader

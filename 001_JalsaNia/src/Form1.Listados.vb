@@ -66,8 +66,6 @@ Partial Public Class Form1
         reader = Nothing
     End Sub
     Public Sub showgrid4()
-        Dim c, r As Integer
-        r = 1
         With listfich
             Dim command As New MySQLCommand
             command.Connection = DBCon
@@ -79,22 +77,12 @@ Partial Public Class Form1
             agregarParametro(command, "@desde", .fechalistados1.Text)
             agregarParametro(command, "@hasta", .fechalistados2.Text)
             command.CommandType = CommandType.Text
-            command.Connection = DBCon
             Dim da As New MySQLDataAdapter(command)
             Dim ds As New DataSet
             da.Fill(ds)
             .DataGrid4.DataSource = ds.Tables(0).DefaultView
 
             ds = Nothing
-
-            Dim a As Integer
-            a = .DataGrid4.RowCount
-
-            If c Mod 2 = 0 Then
-                c = a / 2
-            Else
-                c = (a + 1) / 2
-            End If
 
             Dim command1 As New MySQLCommand
             command1.Connection = DBCon
@@ -206,7 +194,6 @@ Partial Public Class Form1
             command.Connection = DBCon
             command.CommandText = "SELECT * FROM " & nombreTabla("USUARIOS") & " "
             command.CommandType = CommandType.Text
-            command.Connection = DBCon
             Dim da As New MySQLDataAdapter(command)
             Dim ds As New DataSet
             Try
@@ -264,9 +251,8 @@ Partial Public Class Form1
             Dim tiempotrabajado As Date
             Dim totaltrabajado As Date
             Dim usuario As String
-            Dim fecha2 As Date = Now
             Dim fecha As String
-            fecha = Format(fecha2.Date, "yyyy/MM/dd")
+            fecha = Format(Now.Date, "yyyy/MM/dd")
             Dim tabla As String
             tabla = "temporal"
 
@@ -421,8 +407,7 @@ Partial Public Class Form1
     Public Function SumarHoras(ByVal h1 As String, ByVal h2 As String) As String
         Dim separador1() = h1.Split(":")
         Dim separador2() = h2.Split(":")
-        Dim d As New Date
-        d = New Date(1900, 1, 1, Integer.Parse(separador1(0)), Integer.Parse(separador1(1)), 0)
+        Dim d As New Date(1900, 1, 1, Integer.Parse(separador1(0)), Integer.Parse(separador1(1)), 0)
         d = d.AddHours(Integer.Parse(separador2(0)))
         d = d.AddMinutes(Integer.Parse(separador2(1)))
         Return d.ToShortTimeString()
@@ -430,14 +415,11 @@ Partial Public Class Form1
     Private Sub showgrid5()
         With fichemp
 
-            Dim fecha, hsentradatemp, ee As Date
-
             Dim command As MySQLCommand
             command = New MySQLCommand
             command.Connection = DBCon
             command.CommandText = "SELECT * FROM " & nombreTabla("temporal")
             command.CommandType = CommandType.Text
-            command.Connection = DBCon
             Dim da As New MySQLDataAdapter(command)
             Dim ds As New DataSet
             Try
@@ -458,8 +440,6 @@ Partial Public Class Form1
                 Exit Sub
             End Try
             reader.Close()
-            Dim a As Integer
-            a = .DataGrid4.RowCount
 
         End With
     End Sub

@@ -20,8 +20,8 @@ Public Class listfich
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles fechalistados1.KeyPress
-        ' Setting Chr(0) swallows typed characters, so the date can only be set from the calendar.
-        e.KeyChar = Chr(0)
+        ' Setting NullChar swallows typed characters, so the date can only be set from the calendar.
+        e.KeyChar = ControlChars.NullChar
 
     End Sub
 
@@ -51,7 +51,7 @@ Public Class listfich
     End Sub
 
     Private Sub fechalistados2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles fechalistados2.KeyPress
-        e.KeyChar = Chr(0)
+        e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fechalistados2.TextChanged
@@ -69,7 +69,7 @@ Public Class listfich
     End Sub
 
     Private Sub USUARIOSlistados_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles USUARIOSlistados.KeyPress
-        e.KeyChar = Chr(0)
+        e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub USUARIOSlistados_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles USUARIOSlistados.SelectedIndexChanged
@@ -128,7 +128,7 @@ Public Class listfich
     End Sub
 
     Private Sub tipo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tipo.KeyPress
-        e.KeyChar = Chr(0)
+        e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub tipo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tipo.SelectedIndexChanged
